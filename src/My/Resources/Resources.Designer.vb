@@ -1,0 +1,114 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My.Resources
+    
+    '''<summary>
+    '''  ローカライズされた文字列などを検索するための、厳密に型指定されたリソース クラスです。
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Private resourceCulture As Global.System.Globalization.CultureInfo
+
+        '''<summary>
+        '''  このクラスで使用されているキャッシュされた ResourceManager インスタンスを返します。
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("taku2.Resources", GetType(Resources).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        '''<summary>
+        '''  厳密に型指定されたこのリソース クラスを使用して、すべての検索リソースに対し、
+        '''  現在のスレッドの CurrentUICulture プロパティをオーバーライドします。
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+        Friend Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set(ByVal value As Global.System.Globalization.CultureInfo)
+                resourceCulture = value
+            End Set
+        End Property
+
+        '''<summary>
+        '''  System.Drawing.Bitmap 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property batu() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("batu", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  System.Drawing.Bitmap 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property batu2() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("batu2", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  System.Drawing.Bitmap 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property maru() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("maru", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  System.Drawing.Bitmap 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property maru2() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("maru2", resourceCulture)
+                Return CType(obj, System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  System.IO.UnmanagedMemoryStream 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property pinpon() As System.IO.UnmanagedMemoryStream
+            Get
+                Return ResourceManager.GetStream("pinpon", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  System.IO.UnmanagedMemoryStream 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property sbatu() As System.IO.UnmanagedMemoryStream
+            Get
+                Return ResourceManager.GetStream("sbatu", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  System.IO.UnmanagedMemoryStream 型のローカライズされたリソースを検索します。
+        '''</summary>
+        Friend ReadOnly Property smaru() As System.IO.UnmanagedMemoryStream
+            Get
+                Return ResourceManager.GetStream("smaru", resourceCulture)
+            End Get
+        End Property
+    End Module
+End Namespace
