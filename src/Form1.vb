@@ -36,9 +36,9 @@ Public Class Form1
             LstCard.Items.Clear()
             For d = 0 To Dirs.Length - 1
 
-                ' Keeps only the text after the last backslash, the folder name;
+                ' Keeps only the text after the last directory separator, the folder name;
                 ' LstCard_SelectedIndexChanged rebuilds the full path from it.
-                LstCard.Items.Add(Mid(Dirs(d), InStrRev(Dirs(d), "\") + 1))
+                LstCard.Items.Add(Path.GetFileName(Dirs(d)))
 
             Next
         Catch
