@@ -53,11 +53,11 @@ Public Class Form1
     ''' </summary>
     Private Sub ChoiceMondai()
         L1 = nRandom.Next(count)
-        ' count must be at least 2; with 0 or 1 image every draw equals L1 and this loop never
-        ' ends.
+        ' With a single image every draw equals L1, so the loop stops at once and both cards show
+        ' that image.
         Do
             R1 = nRandom.Next(count)
-        Loop While L1 = R1
+        Loop While L1 = R1 AndAlso count > 1
 
     End Sub
     ''' <summary>

@@ -86,6 +86,7 @@ Public Class Form1Tests
     Public Sub ChoosingACardSetShowsAQuestionFromThatSet()
         MakePictures(Path.Combine(work, "Card", "animals"), 10, 20, 30)
         MakePictures(Path.Combine(work, "Card", "fruits"), 40, 50)
+        MakePictures(Path.Combine(work, "Card", "single"), 60)
         Open()
         form.LstCard.SelectedItem = "animals"
 
@@ -93,6 +94,10 @@ Public Class Form1Tests
         Assert.NotEqual(left, right)
         Assert.Contains(form.PicMondai.Image.Width, {left, right})
         Assert.Subset(New HashSet(Of Integer)({10, 20, 30}), New HashSet(Of Integer)({left, right}))
+
+        ' A set of one picture shows it on both cards and does not hang.
+        form.LstCard.SelectedItem = "single"
+        Assert.Equal({60, 60, 60}, {form.PicMondai.Image.Width, form.BtnL.BackgroundImage.Width, form.BtnR.BackgroundImage.Width})
     End Sub
 
     <Fact>
