@@ -72,17 +72,16 @@ Public Class Form1
         Else
             nMondai = L1
         End If
-        Dim fsMondai As New FileStream(line(nMondai), FileMode.Open)
+        ' An Image reads its stream for as long as it is shown, so each file is read whole into a
+        ' memory stream that stays open; the file is closed at once, even when it holds no picture.
+        Dim fsMondai As New MemoryStream(File.ReadAllBytes(line(nMondai)))
         Me.PicMondai.Image = Image.FromStream(fsMondai)
-        fsMondai.Close()
 
-        Dim fsMondaiL As New FileStream(line(L1), FileMode.Open)
+        Dim fsMondaiL As New MemoryStream(File.ReadAllBytes(line(L1)))
         Me.BtnL.BackgroundImage = Image.FromStream(fsMondaiL)
-        fsMondaiL.Close()
 
-        Dim fsMondaiR As New FileStream(line(R1), FileMode.Open)
+        Dim fsMondaiR As New MemoryStream(File.ReadAllBytes(line(R1)))
         Me.BtnR.BackgroundImage = Image.FromStream(fsMondaiR)
-        fsMondaiR.Close()
 
 
     End Sub
