@@ -197,11 +197,9 @@ Public Class Form1
         Dim fld As New FolderBrowserDialog
         ' 初期表示するディレクトリを設定する
         fld.SelectedPath = Directory.GetCurrentDirectory
-        ' Cleared before the dialog, so cancelling leaves no set loaded and Next and the timer
-        ' stop advancing, while the old pictures stay on screen.
-        stPrompt = Nothing
-
+        ' Cancelling keeps the loaded set and shows no new question.
         If fld.ShowDialog = Windows.Forms.DialogResult.OK Then
+            stPrompt = Nothing
             Dim stFilename As String
             Dim stFoldPath As String = fld.SelectedPath
             ' stPrompt collects one path per line, jpg first, then png, then gif; MakeMondai
@@ -215,14 +213,14 @@ Public Class Form1
             For Each stFilename In Directory.GetFileSystemEntries(stFoldPath, "*.gif")
                 stPrompt = stPrompt & stFilename & Environment.NewLine
             Next stFilename
+            '配列へ変換
+            If stPrompt <> Nothing Then
+                Call MakeMondai(stPrompt)
+                Call ChoiceMondai()
+                Call ShowMondai()
+            End If
         End If
         fld.Dispose()
-        '配列へ変換
-        If stPrompt <> Nothing Then
-            Call MakeMondai(stPrompt)
-            Call ChoiceMondai()
-            Call ShowMondai()
-        End If
     End Sub
 
     Private Sub BtnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNext.Click
