@@ -74,14 +74,14 @@ Public Class Form1
         End If
         ' An Image reads its stream for as long as it is shown, so each file is read whole into a
         ' memory stream that stays open; the file is closed at once, even when it holds no picture.
-        Dim fsMondai As New MemoryStream(File.ReadAllBytes(line(nMondai)))
-        Me.PicMondai.Image = Image.FromStream(fsMondai)
+        Dim msMondai As New MemoryStream(File.ReadAllBytes(line(nMondai)))
+        Me.PicMondai.Image = Image.FromStream(msMondai)
 
-        Dim fsMondaiL As New MemoryStream(File.ReadAllBytes(line(L1)))
-        Me.BtnL.BackgroundImage = Image.FromStream(fsMondaiL)
+        Dim msMondaiL As New MemoryStream(File.ReadAllBytes(line(L1)))
+        Me.BtnL.BackgroundImage = Image.FromStream(msMondaiL)
 
-        Dim fsMondaiR As New MemoryStream(File.ReadAllBytes(line(R1)))
-        Me.BtnR.BackgroundImage = Image.FromStream(fsMondaiR)
+        Dim msMondaiR As New MemoryStream(File.ReadAllBytes(line(R1)))
+        Me.BtnR.BackgroundImage = Image.FromStream(msMondaiR)
 
 
     End Sub
